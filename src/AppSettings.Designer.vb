@@ -1,0 +1,49 @@
+Option Strict On
+Option Explicit On
+
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "9.0.0.0"),  _
+ Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+Friend NotInheritable Class AppSettings
+    Inherits Global.System.Configuration.ApplicationSettingsBase
+    
+    Private Shared defaultInstance As AppSettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New AppSettings()),AppSettings)
+    
+#Region "My.Settings Auto-Save Functionality"
+    Private Shared addedHandler As Boolean
+
+    Private Shared addedHandlerLockObject As New Object
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+    Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
+        If AppHost.Application.SaveMySettingsOnExit Then
+            SettingsAccess.Settings.Save()
+        End If
+    End Sub
+#End Region
+    
+    Public Shared ReadOnly Property Instance() As AppSettings
+        Get
+            If Not addedHandler Then
+                SyncLock addedHandlerLockObject
+                    If Not addedHandler Then
+                        AddHandler AppHost.Application.Shutdown, AddressOf AutoSaveSettings
+                        addedHandler = True
+                    End If
+                End SyncLock
+            End If
+            Return defaultInstance
+        End Get
+    End Property
+End Class
+
+<Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+Friend Module SettingsAccess
+    
+    <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+    Friend ReadOnly Property Settings() As AppSettings
+        Get
+            Return AppSettings.Instance
+        End Get
+    End Property
+End Module
