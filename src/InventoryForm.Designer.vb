@@ -210,7 +210,6 @@ Partial Class InventoryForm
         Me.LocationLink.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(220, Byte), Integer))
         Me.LocationLink.Font = New System.Drawing.Font(StringStore.BC1AA, 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationLink.ForeColor = System.Drawing.Color.Black
-        Me.LocationLink.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
         Me.LocationLink.LinkColor = System.Drawing.Color.Black
         Me.LocationLink.Location = New System.Drawing.Point(21, 20)
         Me.LocationLink.Margin = New System.Windows.Forms.Padding(3, 0, 0, 0)

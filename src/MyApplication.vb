@@ -1,0 +1,10 @@
+Namespace My
+    ''' <summary>
+    ''' The compiler's Sub Main for MyType WindowsForms runs this application, which opens FormState.
+    ''' </summary>
+    Partial Friend Class MyApplication
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = AppHost.Forms.FormState
+        End Sub
+    End Class
+End Namespace
