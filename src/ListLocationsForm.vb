@@ -74,7 +74,7 @@ Public Class ListLocationsForm
         UpdateContextMenu()
     End Sub
 
-    Private Sub EditSelectedLocations(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveMenuItem.Click, TargetList.DoubleClick
+    Private Sub EditSelectedLocations(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditMenuItem.Click, TargetList.DoubleClick
         Dim dialog As InputDialog
         Dim oldName, itemCount, newName As String
         If TargetList.SelectedItems.Count <> 0 Then
@@ -103,7 +103,7 @@ Public Class ListLocationsForm
         End If
     End Sub
 
-    Private Sub RemoveSelectedLocations(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditMenuItem.Click, RemoveButton.Click
+    Private Sub RemoveSelectedLocations(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveMenuItem.Click, RemoveButton.Click
         Dim dialog As MessageDialog
         Dim message, location As String
         If TargetList.SelectedItems.Count <> 0 Then
