@@ -16,7 +16,6 @@ Partial Class InputDialog
         '
         'InputDialog
         '
-        Me.ClientSize = New System.Drawing.Size(380, 180)
         Me.Controls.Add(Me.CB0AA)
         Me.Name = "InputDialog"
         Me.ResumeLayout(False)

@@ -51,7 +51,7 @@ Partial Class MessageDialog
         '
         Me.OKButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.OKButton.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.OKButton.Location = New System.Drawing.Point(198, 100)
+        Me.OKButton.Location = New System.Drawing.Point(198, 140)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(80, 28)
         Me.OKButton.TabIndex = 1
@@ -61,7 +61,7 @@ Partial Class MessageDialog
         '
         Me.CancelDialogButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.CancelDialogButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.CancelDialogButton.Location = New System.Drawing.Point(286, 100)
+        Me.CancelDialogButton.Location = New System.Drawing.Point(286, 140)
         Me.CancelDialogButton.Name = "CancelDialogButton"
         Me.CancelDialogButton.Size = New System.Drawing.Size(80, 28)
         Me.CancelDialogButton.TabIndex = 2
@@ -71,7 +71,7 @@ Partial Class MessageDialog
         '
         Me.AcceptButton = Me.OKButton
         Me.CancelButton = Me.CancelDialogButton
-        Me.ClientSize = New System.Drawing.Size(380, 140)
+        Me.ClientSize = New System.Drawing.Size(380, 180)
         Me.Controls.Add(Me.IconBox)
         Me.Controls.Add(Me.C50AA)
         Me.Controls.Add(Me.fun)

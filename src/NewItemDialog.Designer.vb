@@ -18,7 +18,6 @@ Partial Class NewItemDialog
         '
         'NewItemDialog
         '
-        Me.ClientSize = New System.Drawing.Size(380, 180)
         Me.Controls.Add(Me.ful)
         Me.Name = "NewItemDialog"
         Me.ResumeLayout(False)
