@@ -12,9 +12,9 @@ Friend Class EncodingHelper
         Dim octets As Integer
 
         Try
-            ' Length / 2 is a Double, and Convert.ToInt32 rounds half to even: a length of 5 gives
-            ' 2 octets, and 7 gives 4.
-            octets = Convert.ToInt32(hexEncoded.Length / 2)
+            ' Length / 2 is rounded up, so an odd length ends in a lone character whose pair can't
+            ' be read, and the input is refused like any other bad hex.
+            octets = Convert.ToInt32(Math.Ceiling(hexEncoded.Length / 2))
             Dim result(octets - 1) As Byte
             For i As Integer = 0 To octets - 1
                 ' Each two-character pair is read as base 16, for example "1F" becomes 31. Any

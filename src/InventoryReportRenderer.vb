@@ -60,7 +60,7 @@ Public Class InventoryReportRenderer
         ' the bitmap height will not match the rows drawn.
         For i = 0 To _stats.Item(_cut).Count - 1
             Dim cutType As String = _stats.Item(_cut).Item(i).GroupName
-            If _filter.Matches(cutType, _cut) And Not cutType = StringStore.C01AA Then
+            If _filter.Matches(cutType, _cut) And Not cutType = StringStore.bui Then
                 ' Each group costs 73 pixels besides its item rows: 18 + 7 for the header, 18 for
                 ' the totals row and 30 for the gap after it.
                 pageHeight = pageHeight + 73

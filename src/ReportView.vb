@@ -24,6 +24,14 @@ Public Class ReportView
         If picture.Image IsNot Nothing Then picture.Image.Dispose()
         picture.Image = renderer.Render(ClientSize.Width, ClientSize.Height)
     End Sub
+
+    ''' <summary>
+    ''' A report already shown is drawn again to fill the new size.
+    ''' </summary>
+    Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+        MyBase.OnSizeChanged(e)
+        If picture.Image IsNot Nothing Then RenderReport()
+    End Sub
 End Class
 
 ''' <summary>

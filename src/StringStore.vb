@@ -23,7 +23,6 @@ Friend Module StringStore
     Friend Const BF1AA As String = "BF1AA"
     Friend Const BG1AA As String = "BG1AA"
     Friend Const BH1AA As String = "BH1AA"
-    Friend Const C01AA As String = "C01AA"
     Friend Const C02AA As String = "C02AA"
     Friend Const C11AA As String = "C11AA"
     Friend Const C12AA As String = "C12AA"
