@@ -265,7 +265,7 @@ Public Class ListLocationsForm
 
     ''' <summary>
     ''' Returns a name that is unique in the right list and adds it with a count of "0". The
-    ''' reserved StringStore.B52AA name is treated as taken. A clash appends "_2", "_3" and so on to
+    ''' hidden StringStore.clu location is treated as taken. A clash appends "_2", "_3" and so on to
     ''' the original name. For example, if "Shed" and "Shed_2" already exist, this adds "Shed_3".
     ''' </summary>
     Private Function AddLocation(ByVal name As String) As String
@@ -274,7 +274,7 @@ Public Class ListLocationsForm
         exists = False
         Dim number As Integer
         Dim newItem As ListViewItem
-        If newName = StringStore.B52AA Then exists = True
+        If newName = StringStore.clu Then exists = True
         For Each item As ListViewItem In TargetList.Items
             If item.Text = newName Then exists = True
         Next

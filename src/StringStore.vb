@@ -14,7 +14,6 @@ Friend Module StringStore
     Friend Const B37AA As String = "B37AA"
     Friend Const B41AA As String = "B41AA"
     Friend Const B42AA As String = "B42AA"
-    Friend Const B52AA As String = "B52AA"
     Friend Const BA2AA As String = "BA2AA"
     Friend Const BB1AA As String = "BB1AA"
     Friend Const BC1AA As String = "BC1AA"
