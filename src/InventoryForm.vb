@@ -14,7 +14,7 @@ Public Class InventoryForm
         PopulateItems()
         PopulateMemberVariables()
 
-        If CategoryList.Items(0) IsNot Nothing Then
+        If CategoryList.Items.Count > 0 Then
             CategoryList.SelectedItem = CategoryList.Items(0)
         End If
 
@@ -194,7 +194,7 @@ Public Class InventoryForm
     End Sub
 
     Private Sub CategoryList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CategoryList.SelectedIndexChanged
-        DisplayItems(Trim(SearchBox.Text))
+        DisplayItems(Trim(StrConv(SearchBox.Text, VbStrConv.ProperCase)))
         If ItemList.Items.Count > 0 Then
             ItemList.SelectedItem = ItemList.Items(0)
             ItemList.Focus()
@@ -370,7 +370,7 @@ Public Class InventoryForm
                 ' if it is not already there.
                 If AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Contains(Trim(AddItem.CB0AA.Text)) = False Then
                     AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Add(Trim(AddItem.CB0AA.Text))
-                    DisplayItems(Trim(SearchBox.Text))
+                    DisplayItems(Trim(StrConv(SearchBox.Text, VbStrConv.ProperCase)))
                     If ItemList.Items.Count > 0 Then
                         ItemList.SelectedItem = ItemList.Items(0)
                     End If
