@@ -326,7 +326,10 @@ Public Class InventoryForm
         Dim manageForm As ManageCategoriesDialog = New ManageCategoriesDialog()
         manageForm.ShowDialog()
         manageForm.Dispose()
-        ' Only the inventory list is redrawn after managing categories.
+        ' The category and item lists are drawn again from the catalog as Manage left it, with the
+        ' search filter, and then the inventory list.
+        DisplayCategories(Trim(StrConv(SearchBox.Text, VbStrConv.ProperCase)))
+        DisplayItems(Trim(StrConv(SearchBox.Text, VbStrConv.ProperCase)))
         DisplayStuffInventory()
     End Sub
 

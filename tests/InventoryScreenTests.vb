@@ -210,7 +210,7 @@ Public Class InventoryScreenTests
             Ui.Data.ItemRecords.Add(record)
         Next
         Dim keptOnCancel As Boolean
-        Dim shown As String() = Nothing
+        Dim shown As String() = Nothing, categories As String() = Nothing, items As String() = Nothing
         Ui.OnInventory(
             Sub(form)
                 Ui.Answer(Of ManageCategoriesDialog)(DialogResult.OK,
@@ -231,6 +231,8 @@ Public Class InventoryScreenTests
                     End Sub)
                 form.ManageButton.PerformClick()
                 shown = Texts(form.InventoryList)
+                categories = Texts(form.CategoryList)
+                items = Texts(form.ItemList)
             End Sub)
 
         Assert.True(keptOnCancel)
@@ -239,6 +241,8 @@ Public Class InventoryScreenTests
         Assert.Equal({"Toaster", "Microwave", "Blender"}.OrderBy(Function(k) k), Ui.Data.CategoryItems("Cooking"))
         Assert.Equal({"Toaster/Cooking/" & StringStore.clu, "Bed/Furniture/" & StringStore.clu}, Records())
         Assert.Equal({"Bed", "Toaster"}, shown)
+        Assert.Equal({"Cooking", "Electronics", "Furniture", "Garden"}, categories)
+        Assert.Equal({"Blender", "Microwave", "Toaster"}, items)
     End Sub
 
     <Fact>
