@@ -352,6 +352,7 @@ Public Class InventoryForm
             If AddItem.DialogResult = DialogResult.OK Then
                 ' A name that is blank after trimming closes the dialog without adding anything.
                 If Trim(AddItem.CB0AA.Text) = "" Then
+                    AddItem.Dispose()
                     Exit Sub
                 End If
                 Dim itemToAdd As EasyInventory.ItemRecordType

@@ -33,6 +33,8 @@ Public Class InventoryReportRenderer
             emptyGraphics.Clear(Color.White)
             Dim messageFont As Font = New Font(StringStore.buc, 12, FontStyle.Regular)
             emptyGraphics.DrawString(StringStore.B01AA, messageFont, Brushes.Red, 15, _topMargin)
+            messageFont.Dispose()
+            emptyGraphics.Dispose()
             Return emptyImage
         End If
 
@@ -255,6 +257,12 @@ Public Class InventoryReportRenderer
 
         Next
 
+        b.Dispose()
+        rjust.Dispose()
+        fontBold.Dispose()
+        itemF.Dispose()
+        p.Dispose()
+        g.Dispose()
         Return img
 
 

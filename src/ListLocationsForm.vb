@@ -124,6 +124,7 @@ Public Class ListLocationsForm
                         item.Remove()
                         AppHost.Forms.FormState.Session.Storage.fdi(item.Text)
                     End If
+                    dialog.Dispose()
                 Else
                     item.Remove()
                     AppHost.Forms.FormState.Session.Storage.fdi(item.Text)
