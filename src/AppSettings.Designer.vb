@@ -15,7 +15,7 @@ Friend NotInheritable Class AppSettings
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
-        If AppHost.Application.SaveMySettingsOnExit Then
+        If My.Application.SaveMySettingsOnExit Then
             SettingsAccess.Settings.Save()
         End If
     End Sub
@@ -26,7 +26,7 @@ Friend NotInheritable Class AppSettings
             If Not addedHandler Then
                 SyncLock addedHandlerLockObject
                     If Not addedHandler Then
-                        AddHandler AppHost.Application.Shutdown, AddressOf AutoSaveSettings
+                        AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
                         addedHandler = True
                     End If
                 End SyncLock

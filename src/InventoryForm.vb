@@ -44,8 +44,8 @@ Public Class InventoryForm
     ''' </summary>
     Private Sub PopulateAutocompleteList()
         SearchBox.AutoCompleteCustomSource.Clear()
-        For Each key As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
-            For Each item As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(key)
+        For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
+            For Each item As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(key)
                 SearchBox.AutoCompleteCustomSource.Add(item)
             Next
         Next
@@ -53,8 +53,8 @@ Public Class InventoryForm
 
     Private Sub DisplayLocations()
         LocationCombo.Items.Clear()
-        For i As Integer = 0 To AppHost.Forms.FormState.Session.Storage.InventoryData.Location.Count - 1
-            LocationCombo.Items.Add(AppHost.Forms.FormState.Session.Storage.InventoryData.Location(i))
+        For i As Integer = 0 To My.Forms.FormState.Session.Storage.InventoryData.Location.Count - 1
+            LocationCombo.Items.Add(My.Forms.FormState.Session.Storage.InventoryData.Location(i))
         Next
         ' With the list just cleared, setting index 0 raises SelectedIndexChanged, which redraws
         ' the inventory and its header. Because the combo is sorted, this picks the first location
@@ -72,17 +72,17 @@ Public Class InventoryForm
         CategoryList.Items.Clear() 'Clear the category listbox
 
         If categoryToSearchFor = "" Then 'If the search string is empty, display all categories
-            For Each key As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
+            For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
                 If key.ToString() <> StringStore.cfa Then
                     CategoryList.Items.Add(key.ToString())
                     characterCount += 1
                 End If
             Next
         Else 'Search if the search string is a substring of a category and display the category
-            For Each key As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
+            For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
                 If key.ToString <> StringStore.cfc Then
                     Dim matchFound As Boolean = False
-                    For Each item As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(key.ToString)
+                    For Each item As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(key.ToString)
                         Dim itemLength As Integer = item.Length
                         ' An item matches when its first N characters equal the search text, where
                         ' N is the search length. For example, "Ham" matches "Hammer" but not
@@ -134,7 +134,7 @@ Public Class InventoryForm
             ' If the category is not a key of CategoryItems, the lookup throws and the item list
             ' stays empty.
             Try
-                itemList = AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(itemsOfServiceToDisplay)
+                itemList = My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(itemsOfServiceToDisplay)
 
                 For i As Integer = 0 To itemList.Count - 1
                     Me.ItemList.Items.Add(itemList(i))
@@ -144,7 +144,7 @@ Public Class InventoryForm
         Else
             Dim itemList As List(Of String) = New List(Of String)
             Try
-                itemList = AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(itemsOfServiceToDisplay)
+                itemList = My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(itemsOfServiceToDisplay)
 
                 For i As Integer = 0 To itemList.Count - 1
                     Dim itemLength As Integer = itemList(i).Length
@@ -170,15 +170,15 @@ Public Class InventoryForm
         selectedLocation = LocationCombo.SelectedItem.ToString()
 
         Dim numberOfItems As Integer
-        numberOfItems = AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count
+        numberOfItems = My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count
 
         InventoryList.Items.Clear()
         For i As Integer = 0 To numberOfItems - 1
             ' This runs for every record, including those at other locations, before the location
             ' filter.
-            AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords(i).setObjString("Item")
-            If AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords(i).Location = selectedLocation Then
-                InventoryList.Items.Add(AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords(i))
+            My.Forms.FormState.Session.Storage.InventoryData.ItemRecords(i).setObjString("Item")
+            If My.Forms.FormState.Session.Storage.InventoryData.ItemRecords(i).Location = selectedLocation Then
+                InventoryList.Items.Add(My.Forms.FormState.Session.Storage.InventoryData.ItemRecords(i))
             End If
         Next
     End Sub
@@ -225,7 +225,7 @@ Public Class InventoryForm
                 itemToAdd.Quantity = 1
                 itemToAdd.PricePerItem = 0
 
-                AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
+                My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
             Next
             DisplayStuffInventory()
         Else
@@ -236,7 +236,7 @@ Public Class InventoryForm
     Private Function MaxItemCheck(itemsToAdd As Integer) As Boolean
         ' The total after adding must stay at or below 30. For example, 28 records plus 3 selected
         ' makes 31, so the add is refused.
-        If itemsToAdd + AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count > 30 Then
+        If itemsToAdd + My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count > 30 Then
             Return False
         End If
 
@@ -257,7 +257,7 @@ Public Class InventoryForm
         Dim itemToRemove As EasyInventory.ItemRecordType
 
         For Each itemToRemove In InventoryList.SelectedItems
-            AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Remove(itemToRemove)
+            My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Remove(itemToRemove)
         Next
         DisplayStuffInventory()
     End Sub
@@ -365,15 +365,15 @@ Public Class InventoryForm
                 itemToAdd.Owner = StringStore.cgc
                 itemToAdd.Quantity = 1
                 itemToAdd.PricePerItem = 0
-                AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
+                My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
 
 
                 DisplayStuffInventory()
 
                 ' A record is added every time, but the name joins the category's item list only
                 ' if it is not already there.
-                If AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Contains(Trim(AddItem.CB0AA.Text)) = False Then
-                    AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Add(Trim(AddItem.CB0AA.Text))
+                If My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Contains(Trim(AddItem.CB0AA.Text)) = False Then
+                    My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Add(Trim(AddItem.CB0AA.Text))
                     DisplayItems(Trim(StrConv(SearchBox.Text, VbStrConv.ProperCase)))
                     If ItemList.Items.Count > 0 Then
                         ItemList.SelectedItem = ItemList.Items(0)
@@ -422,7 +422,7 @@ Public Class InventoryForm
             AddItem.C50AA.Text = StringStore.cgk + UCase(itemNameTemp)
 
             'Add all the categories to a combobox
-            For Each key As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
+            For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
                 If key.ToString() <> StringStore.BH1AA Then
                     AddItem.ful.Items.Add(key.ToString())
                 End If
@@ -441,10 +441,10 @@ Public Class InventoryForm
             itemToAdd.Category = AddItem.fum
 
             If AddItem.DialogResult = DialogResult.OK Then
-                If Not AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.fum).Contains(itemNameTemp) Then
-                    AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.fum).Add(itemNameTemp)
+                If Not My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.fum).Contains(itemNameTemp) Then
+                    My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.fum).Add(itemNameTemp)
                 End If
-                AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
+                My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
                 ' The new name is added to the autocomplete list directly instead of rebuilding
                 ' the whole list.
                 SearchBox.AutoCompleteCustomSource.Add(itemNameTemp)

@@ -15,7 +15,7 @@ Public Class InventoryReportRenderer
         _filter = filter
         _sortOrder = sortOrder
         _stats = stats
-        _settings = AppHost.Forms.FormState.Session.Storage.InventoryData.CurrentUserSettings
+        _settings = My.Forms.FormState.Session.Storage.InventoryData.CurrentUserSettings
     End Sub
 
     ''' <summary>
@@ -26,7 +26,7 @@ Public Class InventoryReportRenderer
 
         ' With no item records at all, a panel-sized image carrying only the message is returned,
         ' and no groups or totals are drawn.
-        If AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count = 0 Then
+        If My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count = 0 Then
             Dim emptyImage As Image = New Bitmap(panelWidth, panelHeight)
             Dim emptyGraphics As Graphics = Graphics.FromImage(emptyImage)
             emptyGraphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -66,8 +66,8 @@ Public Class InventoryReportRenderer
                 ' Each group costs 73 pixels besides its item rows: 18 + 7 for the header, 18 for
                 ' the totals row and 30 for the gap after it.
                 pageHeight = pageHeight + 73
-                For j = 0 To AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count - 1
-                    Dim itemRecord As ItemRecordType = AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Item(j)
+                For j = 0 To My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count - 1
+                    Dim itemRecord As ItemRecordType = My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Item(j)
 
                     If _filter.Matches(itemRecord) And Messages.IsInGroup(_cut, cutType, itemRecord) = True Then
                         pageHeight = pageHeight + 18
@@ -119,7 +119,7 @@ Public Class InventoryReportRenderer
                 ' The swatch colour is looked up by index i in the report view's own grouped
                 ' statistics. This relies on that list having the same groups in the same order as
                 ' _stats for _cut.
-                b.Color = AppHost.Forms.FormState.ReportView.ColorMap.getColor(AppHost.Forms.FormState.ReportView.SelectedField, AppHost.Forms.FormState.ReportView.GroupedStats.Item(AppHost.Forms.FormState.ReportView.SelectedField).Item(i).GroupName)
+                b.Color = My.Forms.FormState.ReportView.ColorMap.getColor(My.Forms.FormState.ReportView.SelectedField, My.Forms.FormState.ReportView.GroupedStats.Item(My.Forms.FormState.ReportView.SelectedField).Item(i).GroupName)
 
 
                 g.FillRectangle(b, _leftMargin, yCoord + 3, 10, 10)
@@ -163,8 +163,8 @@ Public Class InventoryReportRenderer
                 ' This must run before the item loop.
                 _settings.DataColumnsView.resetTotals()
 
-                For j = 0 To AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count - 1
-                    Dim itemRecord As ItemRecordType = AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Item(j)
+                For j = 0 To My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Count - 1
+                    Dim itemRecord As ItemRecordType = My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Item(j)
                     ' This is the same test as the sizing pass, and each row that passes adds
                     ' exactly 18 pixels.
                     If _filter.Matches(itemRecord) And Messages.IsInGroup(_cut, cutType, itemRecord) = True Then
@@ -309,33 +309,33 @@ Public Class InventoryReportRenderer
 
         yStart = yStart + 18
         g.DrawString(StringStore.bvk, titleF, Brushes.Black, 0 + _leftMargin, yStart)
-        Dim st As String = AppHost.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Category)
+        Dim st As String = My.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Category)
         If st = "" Then st = "ALL"
         g.DrawString(st, titleF, Brushes.Black, 70 + _leftMargin, yStart)
 
         yStart = yStart + 18
         g.DrawString(StringStore.bvm, titleF, Brushes.Black, 0 + _leftMargin, yStart)
-        st = AppHost.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Condition)
+        st = My.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Condition)
         If st = "" Then st = "ALL"
         g.DrawString(st, titleF, Brushes.Black, 70 + _leftMargin, yStart)
 
 
         yStart = yStart + 18
         g.DrawString(StringStore.bvo, titleF, Brushes.Black, 0 + _leftMargin, yStart)
-        st = AppHost.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Heir)
+        st = My.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Heir)
         If st = "" Then st = "ALL"
         g.DrawString(st, titleF, Brushes.Black, 70 + _leftMargin, yStart)
 
         yStart = yStart + 18
         g.DrawString(StringStore.bvq, titleF, Brushes.Black, 0 + _leftMargin, yStart)
-        st = AppHost.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Location)
+        st = My.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Location)
         If st = "" Then st = "ALL"
         g.DrawString(st, titleF, Brushes.Black, 70 + _leftMargin, yStart)
 
 
         yStart = yStart + 18
         g.DrawString(StringStore.B21AA, titleF, Brushes.Black, 0 + _leftMargin, yStart)
-        st = AppHost.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Owner)
+        st = My.Forms.FormState.ReportView.Filter.GetCriteriaText(ReportField.Owner)
         If st = "" Then st = "ALL"
         g.DrawString(st, titleF, Brushes.Black, 70 + _leftMargin, yStart)
 

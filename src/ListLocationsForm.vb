@@ -51,7 +51,7 @@ Public Class ListLocationsForm
                 name = item.Text
                 name = AddLocation(name)
                 ' Adding the same preset twice stores a suffixed name, such as "Den_2".
-                AppHost.Forms.FormState.Session.Storage.BB6AA(name)
+                My.Forms.FormState.Session.Storage.BB6AA(name)
             Next
             ' The source selection is cleared so a later click does not add the same presets
             ' again.
@@ -67,7 +67,7 @@ Public Class ListLocationsForm
         If dialog.DialogResult = DialogResult.OK Then
             TargetList.SelectedItems.Clear()
             Dim name As String = AddLocation(dialog.CB0AA.Text)
-            AppHost.Forms.FormState.Session.Storage.BB6AA(name)
+            My.Forms.FormState.Session.Storage.BB6AA(name)
         End If
         ' The dialog's text is read before disposal, and it is released on both OK and Cancel.
         dialog.Dispose()
@@ -95,7 +95,7 @@ Public Class ListLocationsForm
                         If other.Text = newName Then other.SubItems(1).Text = itemCount
                     Next
                     ' Storage receives the final name, which may carry a suffix.
-                    AppHost.Forms.FormState.Session.Storage.fdj(oldName, newName)
+                    My.Forms.FormState.Session.Storage.fdj(oldName, newName)
                 End If
                 dialog.Dispose()
             Next
@@ -122,12 +122,12 @@ Public Class ListLocationsForm
                     dialog.ShowDialog()
                     If dialog.DialogResult = DialogResult.OK Then
                         item.Remove()
-                        AppHost.Forms.FormState.Session.Storage.fdi(item.Text)
+                        My.Forms.FormState.Session.Storage.fdi(item.Text)
                     End If
                     dialog.Dispose()
                 Else
                     item.Remove()
-                    AppHost.Forms.FormState.Session.Storage.fdi(item.Text)
+                    My.Forms.FormState.Session.Storage.fdi(item.Text)
                 End If
             Next
             UpdateContextMenu()
@@ -231,7 +231,7 @@ Public Class ListLocationsForm
         ' Add locations with their item counts to right listview
         Dim itemCounts As Dictionary(Of String, Integer)
         Dim countWidth As Integer = 60
-        itemCounts = AppHost.Forms.FormState.Session.Storage.InventoryData.itemsPerLocation()
+        itemCounts = My.Forms.FormState.Session.Storage.InventoryData.itemsPerLocation()
         With TargetList
             ' The name column fills the rest of the list beside the 60-pixel count column. For
             ' example, 214 - 60 - 5 gives 149.
@@ -240,8 +240,8 @@ Public Class ListLocationsForm
         End With
         Dim location As String
         Dim item As ListViewItem
-        For index As Integer = 0 To AppHost.Forms.FormState.Session.Storage.InventoryData.Location.Count - 1
-            location = AppHost.Forms.FormState.Session.Storage.InventoryData.Location(index)
+        For index As Integer = 0 To My.Forms.FormState.Session.Storage.InventoryData.Location.Count - 1
+            location = My.Forms.FormState.Session.Storage.InventoryData.Location(index)
             ' The StringStore.clu location is never shown, so it cannot be renamed or removed
             ' here.
             If location <> StringStore.clu Then

@@ -11,7 +11,7 @@ Public Class ManageCategoriesDialog
 
     Private Sub DisplayCategories()
         CategoryBox.Items.Clear()
-        For Each key As String In AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
+        For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
             CategoryBox.Items.Add(key)
         Next
     End Sub
@@ -27,7 +27,7 @@ Public Class ManageCategoriesDialog
         Dim name As String = Trim(dialog.CB0AA.Text)
         Dim accepted As Boolean = dialog.DialogResult = DialogResult.OK
         dialog.Dispose()
-        If Not accepted OrElse name = "" OrElse AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.ContainsKey(name) Then
+        If Not accepted OrElse name = "" OrElse My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.ContainsKey(name) Then
             Return Nothing
         End If
         Return name
@@ -36,7 +36,7 @@ Public Class ManageCategoriesDialog
     Private Sub AddButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AddButton.Click
         Dim name As String = AskName("Name of the new category:", "")
         If name Is Nothing Then Exit Sub
-        AppHost.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Add(name, New List(Of String))
+        My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Add(name, New List(Of String))
         DisplayCategories()
     End Sub
 
@@ -48,7 +48,7 @@ Public Class ManageCategoriesDialog
         Dim oldName As String = CategoryBox.SelectedItem.ToString()
         Dim name As String = AskName("New name of [" & oldName & "]:", oldName)
         If name Is Nothing Then Exit Sub
-        With AppHost.Forms.FormState.Session.Storage.InventoryData
+        With My.Forms.FormState.Session.Storage.InventoryData
             .CategoryItems.Add(name, .CategoryItems(oldName))
             .CategoryItems.Remove(oldName)
             For Each record As ItemRecordType In .ItemRecords
@@ -65,7 +65,7 @@ Public Class ManageCategoriesDialog
     Private Sub RemoveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RemoveButton.Click
         If CategoryBox.SelectedItem Is Nothing Then Exit Sub
         Dim name As String = CategoryBox.SelectedItem.ToString()
-        With AppHost.Forms.FormState.Session.Storage.InventoryData
+        With My.Forms.FormState.Session.Storage.InventoryData
             Dim recordCount As Integer = .ItemRecords.Where(Function(record) record.Category = name).Count()
             If recordCount > 0 Then
                 Dim warning As New MessageDialog(MessageIcon.Warning, "Remove " & name, recordCount & " record(s) in " & name & " will be removed too.", ButtonSet.OK_and_Cancel)

@@ -4,7 +4,7 @@ Namespace My
     ''' </summary>
     Partial Friend Class MyApplication
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = AppHost.Forms.FormState
+            Me.MainForm = My.Forms.FormState
         End Sub
     End Class
 End Namespace

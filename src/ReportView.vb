@@ -41,7 +41,7 @@ End Class
 Public Class GroupedStatistics
     Public ReadOnly Property Item(ByVal field As ReportField) As List(Of StatisticsGroup)
         Get
-            Return AppHost.Forms.FormState.Session.Storage.InventoryData.ItemRecords _
+            Return My.Forms.FormState.Session.Storage.InventoryData.ItemRecords _
                 .Select(Function(record) record.GetField(field.ToString())).Distinct() _
                 .OrderBy(Function(name) name, StringComparer.Ordinal) _
                 .Select(Function(name) New StatisticsGroup With {.GroupName = name}).ToList()

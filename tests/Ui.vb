@@ -10,14 +10,14 @@ Friend Module Ui
     ''' Closes the last run's main window and shows a new one, with a new session.
     ''' </summary>
     Friend Function Start() As FormState
-        AppHost.Forms.FormState = Nothing
-        AppHost.Forms.FormState.Show()
-        Return AppHost.Forms.FormState
+        EasyInventory.My.Forms.FormState = Nothing
+        EasyInventory.My.Forms.FormState.Show()
+        Return EasyInventory.My.Forms.FormState
     End Function
 
     Friend ReadOnly Property Data As InventoryData
         Get
-            Return AppHost.Forms.FormState.Session.Storage.InventoryData
+            Return EasyInventory.My.Forms.FormState.Session.Storage.InventoryData
         End Get
     End Property
 
@@ -46,7 +46,7 @@ Friend Module Ui
                 act(form)
                 form.BackButton.PerformClick()
             End Sub)
-        AppHost.Forms.FormState.InventoryButton.PerformClick()
+        EasyInventory.My.Forms.FormState.InventoryButton.PerformClick()
     End Sub
 
     ''' <summary>
