@@ -4,24 +4,24 @@ Partial Class InputDialog
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.CB0AA = New System.Windows.Forms.TextBox()
+        Me.InputTextBox = New System.Windows.Forms.TextBox()
         Me.SuspendLayout()
         '
-        'CB0AA
+        'InputTextBox
         '
-        Me.CB0AA.Location = New System.Drawing.Point(56, 100)
-        Me.CB0AA.Name = "CB0AA"
-        Me.CB0AA.Size = New System.Drawing.Size(310, 23)
-        Me.CB0AA.TabIndex = 0
+        Me.InputTextBox.Location = New System.Drawing.Point(56, 100)
+        Me.InputTextBox.Name = "InputTextBox"
+        Me.InputTextBox.Size = New System.Drawing.Size(310, 23)
+        Me.InputTextBox.TabIndex = 0
         '
         'InputDialog
         '
-        Me.Controls.Add(Me.CB0AA)
+        Me.Controls.Add(Me.InputTextBox)
         Me.Name = "InputDialog"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
 
-    Friend WithEvents CB0AA As System.Windows.Forms.TextBox
+    Friend WithEvents InputTextBox As System.Windows.Forms.TextBox
 End Class

@@ -1,5 +1,5 @@
 ''' <summary>
-''' A MessageDialog with a text box, CB0AA, that callers fill and read.
+''' A MessageDialog with a text box, InputTextBox, that callers fill and read.
 ''' </summary>
 Public Class InputDialog
 

@@ -280,12 +280,12 @@ Public Class InventoryForm
         Else
             Dim renameItemForm As InputDialog = New InputDialog(MessageIcon.Question, StringStore.cfq, StringStore.BG1AA + currentItemName + StringStore.CG1AA, ButtonSet.OK_and_Cancel)
 
-            renameItemForm.CB0AA.Text = currentItemName
+            renameItemForm.InputTextBox.Text = currentItemName
             renameItemForm.ShowDialog()
 
             If renameItemForm.DialogResult = DialogResult.OK Then
                 Dim itemToChange As EasyInventory.ItemRecordType = InventoryList.Items(index)
-                itemToChange.Item = Trim(renameItemForm.CB0AA.Text)
+                itemToChange.Item = Trim(renameItemForm.InputTextBox.Text)
 
                 DisplayStuffInventory()
             End If
@@ -345,19 +345,19 @@ Public Class InventoryForm
         If MaxItemCheck(1) Then
             Dim AddItem As InputDialog = New InputDialog()
 
-            AddItem.C50AA.Text = StringStore.cfs
-            AddItem.fun.Text = StringStore.cfu + selectedCategory + StringStore.cfw
+            AddItem.TitleLabel.Text = StringStore.cfs
+            AddItem.MessageLabel.Text = StringStore.cfu + selectedCategory + StringStore.cfw
 
             AddItem.ShowDialog()
             If AddItem.DialogResult = DialogResult.OK Then
                 ' A name that is blank after trimming closes the dialog without adding anything.
-                If Trim(AddItem.CB0AA.Text) = "" Then
+                If Trim(AddItem.InputTextBox.Text) = "" Then
                     AddItem.Dispose()
                     Exit Sub
                 End If
                 Dim itemToAdd As EasyInventory.ItemRecordType
                 itemToAdd = New EasyInventory.ItemRecordType
-                itemToAdd.Item = Trim(AddItem.CB0AA.Text)
+                itemToAdd.Item = Trim(AddItem.InputTextBox.Text)
                 itemToAdd.Category = CategoryList.SelectedItem.ToString()
                 itemToAdd.Location = LocationCombo.SelectedItem.ToString()
                 itemToAdd.Heir = StringStore.cfy
@@ -372,8 +372,8 @@ Public Class InventoryForm
 
                 ' A record is added every time, but the name joins the category's item list only
                 ' if it is not already there.
-                If My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Contains(Trim(AddItem.CB0AA.Text)) = False Then
-                    My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Add(Trim(AddItem.CB0AA.Text))
+                If My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Contains(Trim(AddItem.InputTextBox.Text)) = False Then
+                    My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(selectedCategory).Add(Trim(AddItem.InputTextBox.Text))
                     DisplayItems(Trim(StrConv(SearchBox.Text, VbStrConv.ProperCase)))
                     If ItemList.Items.Count > 0 Then
                         ItemList.SelectedItem = ItemList.Items(0)
@@ -419,30 +419,30 @@ Public Class InventoryForm
             itemToAdd.PricePerItem = 0
 
             Dim AddItem As NewItemDialog = New NewItemDialog
-            AddItem.C50AA.Text = StringStore.cgk + UCase(itemNameTemp)
+            AddItem.TitleLabel.Text = StringStore.cgk + UCase(itemNameTemp)
 
             'Add all the categories to a combobox
             For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
                 If key.ToString() <> StringStore.BH1AA Then
-                    AddItem.ful.Items.Add(key.ToString())
+                    AddItem.CategoryCombo.Items.Add(key.ToString())
                 End If
             Next
 
             If CategoryList.SelectedItem IsNot Nothing Then
-                AddItem.ful.SelectedItem = CategoryList.SelectedItem
+                AddItem.CategoryCombo.SelectedItem = CategoryList.SelectedItem
             Else
                 ' With no category selected, the dialog defaults to its first choice.
-                AddItem.ful.SelectedItem = AddItem.ful.Items(0)
+                AddItem.CategoryCombo.SelectedItem = AddItem.CategoryCombo.Items(0)
             End If
 
             AddItem.ShowDialog()
 
             ' The category is read back even on Cancel, but the record is stored only on OK.
-            itemToAdd.Category = AddItem.fum
+            itemToAdd.Category = AddItem.SelectedCategory
 
             If AddItem.DialogResult = DialogResult.OK Then
-                If Not My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.fum).Contains(itemNameTemp) Then
-                    My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.fum).Add(itemNameTemp)
+                If Not My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.SelectedCategory).Contains(itemNameTemp) Then
+                    My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(AddItem.SelectedCategory).Add(itemNameTemp)
                 End If
                 My.Forms.FormState.Session.Storage.InventoryData.ItemRecords.Add(itemToAdd)
                 ' The new name is added to the autocomplete list directly instead of rebuilding

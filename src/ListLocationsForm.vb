@@ -66,7 +66,7 @@ Public Class ListLocationsForm
         dialog.ShowDialog()
         If dialog.DialogResult = DialogResult.OK Then
             TargetList.SelectedItems.Clear()
-            Dim name As String = AddLocation(dialog.CB0AA.Text)
+            Dim name As String = AddLocation(dialog.InputTextBox.Text)
             My.Forms.FormState.Session.Storage.BB6AA(name)
         End If
         ' The dialog's text is read before disposal, and it is released on both OK and Cancel.
@@ -81,7 +81,7 @@ Public Class ListLocationsForm
             For Each item As ListViewItem In TargetList.SelectedItems
                 oldName = item.Text
                 dialog = New InputDialog(MessageIcon.Question, StringStore.cly, StringStore.cma & oldName & "]", ButtonSet.OK_and_Cancel)
-                dialog.CB0AA.Text = oldName
+                dialog.InputTextBox.Text = oldName
                 dialog.ShowDialog()
                 If dialog.DialogResult = DialogResult.OK Then
                     ' The count is kept before the item is removed, because AddLocation recreates
@@ -90,7 +90,7 @@ Public Class ListLocationsForm
                     ' The old row goes before AddLocation runs, so keeping the same name does not
                     ' get a "_2" suffix.
                     item.Remove()
-                    newName = AddLocation(dialog.CB0AA.Text)
+                    newName = AddLocation(dialog.InputTextBox.Text)
                     For Each other As ListViewItem In TargetList.Items
                         If other.Text = newName Then other.SubItems(1).Text = itemCount
                     Next

@@ -22,9 +22,9 @@ Public Class ManageCategoriesDialog
     ''' </summary>
     Private Function AskName(ByVal message As String, ByVal current As String) As String
         Dim dialog As New InputDialog(MessageIcon.Question, "Category", message, ButtonSet.OK_and_Cancel)
-        dialog.CB0AA.Text = current
+        dialog.InputTextBox.Text = current
         dialog.ShowDialog()
-        Dim name As String = Trim(dialog.CB0AA.Text)
+        Dim name As String = Trim(dialog.InputTextBox.Text)
         Dim accepted As Boolean = dialog.DialogResult = DialogResult.OK
         dialog.Dispose()
         If Not accepted OrElse name = "" OrElse My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.ContainsKey(name) Then

@@ -20,8 +20,8 @@ Partial Class MessageDialog
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.IconBox = New System.Windows.Forms.PictureBox()
-        Me.C50AA = New System.Windows.Forms.Label()
-        Me.fun = New System.Windows.Forms.Label()
+        Me.TitleLabel = New System.Windows.Forms.Label()
+        Me.MessageLabel = New System.Windows.Forms.Label()
         Me.OKButton = New System.Windows.Forms.Button()
         Me.CancelDialogButton = New System.Windows.Forms.Button()
         CType(Me.IconBox, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -34,18 +34,18 @@ Partial Class MessageDialog
         Me.IconBox.Size = New System.Drawing.Size(32, 32)
         Me.IconBox.TabStop = False
         '
-        'C50AA
+        'TitleLabel
         '
-        Me.C50AA.Font = New System.Drawing.Font(System.Drawing.SystemFonts.DefaultFont, System.Drawing.FontStyle.Bold)
-        Me.C50AA.Location = New System.Drawing.Point(56, 12)
-        Me.C50AA.Name = "C50AA"
-        Me.C50AA.Size = New System.Drawing.Size(310, 20)
+        Me.TitleLabel.Font = New System.Drawing.Font(System.Drawing.SystemFonts.DefaultFont, System.Drawing.FontStyle.Bold)
+        Me.TitleLabel.Location = New System.Drawing.Point(56, 12)
+        Me.TitleLabel.Name = "TitleLabel"
+        Me.TitleLabel.Size = New System.Drawing.Size(310, 20)
         '
-        'fun
+        'MessageLabel
         '
-        Me.fun.Location = New System.Drawing.Point(56, 36)
-        Me.fun.Name = "fun"
-        Me.fun.Size = New System.Drawing.Size(310, 56)
+        Me.MessageLabel.Location = New System.Drawing.Point(56, 36)
+        Me.MessageLabel.Name = "MessageLabel"
+        Me.MessageLabel.Size = New System.Drawing.Size(310, 56)
         '
         'OKButton
         '
@@ -73,8 +73,8 @@ Partial Class MessageDialog
         Me.CancelButton = Me.CancelDialogButton
         Me.ClientSize = New System.Drawing.Size(380, 180)
         Me.Controls.Add(Me.IconBox)
-        Me.Controls.Add(Me.C50AA)
-        Me.Controls.Add(Me.fun)
+        Me.Controls.Add(Me.TitleLabel)
+        Me.Controls.Add(Me.MessageLabel)
         Me.Controls.Add(Me.OKButton)
         Me.Controls.Add(Me.CancelDialogButton)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -89,8 +89,8 @@ Partial Class MessageDialog
     End Sub
 
     Friend WithEvents IconBox As System.Windows.Forms.PictureBox
-    Friend WithEvents C50AA As System.Windows.Forms.Label
-    Friend WithEvents fun As System.Windows.Forms.Label
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents MessageLabel As System.Windows.Forms.Label
     Friend WithEvents OKButton As System.Windows.Forms.Button
     Friend WithEvents CancelDialogButton As System.Windows.Forms.Button
 End Class

@@ -12,8 +12,8 @@ Public Class MessageDialog
     Public Sub New(ByVal icon As MessageIcon, ByVal title As String, ByVal message As String, ByVal buttons As ButtonSet)
         Me.New()
         IconBox.Image = IconImage(icon)
-        C50AA.Text = title
-        fun.Text = message
+        TitleLabel.Text = title
+        MessageLabel.Text = message
         CancelDialogButton.Visible = (buttons = ButtonSet.OK_and_Cancel)
     End Sub
 

@@ -4,25 +4,25 @@ Partial Class NewItemDialog
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.ful = New System.Windows.Forms.ComboBox()
+        Me.CategoryCombo = New System.Windows.Forms.ComboBox()
         Me.SuspendLayout()
         '
-        'ful
+        'CategoryCombo
         '
-        Me.ful.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ful.Location = New System.Drawing.Point(56, 100)
-        Me.ful.Name = "ful"
-        Me.ful.Size = New System.Drawing.Size(310, 24)
-        Me.ful.Sorted = True
-        Me.ful.TabIndex = 0
+        Me.CategoryCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CategoryCombo.Location = New System.Drawing.Point(56, 100)
+        Me.CategoryCombo.Name = "CategoryCombo"
+        Me.CategoryCombo.Size = New System.Drawing.Size(310, 24)
+        Me.CategoryCombo.Sorted = True
+        Me.CategoryCombo.TabIndex = 0
         '
         'NewItemDialog
         '
-        Me.Controls.Add(Me.ful)
+        Me.Controls.Add(Me.CategoryCombo)
         Me.Name = "NewItemDialog"
         Me.ResumeLayout(False)
 
     End Sub
 
-    Friend WithEvents ful As System.Windows.Forms.ComboBox
+    Friend WithEvents CategoryCombo As System.Windows.Forms.ComboBox
 End Class

@@ -1,14 +1,14 @@
 ''' <summary>
-''' A MessageDialog with a list of categories, ful, that the caller fills and selects.
+''' A MessageDialog with a list of categories, CategoryCombo, that the caller fills and selects.
 ''' </summary>
 Public Class NewItemDialog
 
     ''' <summary>
-    ''' The category chosen in ful.
+    ''' The category chosen in CategoryCombo.
     ''' </summary>
-    Public ReadOnly Property fum As String
+    Public ReadOnly Property SelectedCategory As String
         Get
-            Return ful.Text
+            Return CategoryCombo.Text
         End Get
     End Property
 End Class

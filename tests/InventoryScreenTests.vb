@@ -100,7 +100,7 @@ Public Class InventoryScreenTests
                 For i As Integer = 1 To 24
                     Ui.Data.ItemRecords.Add(Rec("Bed", "Furniture", "Elsewhere"))
                 Next
-                Ui.Answer(Of MessageDialog)(DialogResult.OK, Sub(d) title = d.C50AA.Text)
+                Ui.Answer(Of MessageDialog)(DialogResult.OK, Sub(d) title = d.TitleLabel.Text)
                 form.AddItemButton.PerformClick()
                 atLimit = Ui.Data.ItemRecords.Count
                 form.ItemList.SetSelected(1, False)
@@ -146,8 +146,8 @@ Public Class InventoryScreenTests
                 form.InventoryList.SelectedIndex = 0
                 Ui.Answer(Of InputDialog)(DialogResult.OK,
                     Sub(d)
-                        offered = d.CB0AA.Text
-                        d.CB0AA.Text = " Hand Saw "
+                        offered = d.InputTextBox.Text
+                        d.InputTextBox.Text = " Hand Saw "
                     End Sub)
                 Ui.DoubleClick(form.InventoryList)
                 shown = Texts(form.InventoryList)
@@ -166,7 +166,7 @@ Public Class InventoryScreenTests
             Sub(form)
                 form.CategoryList.SelectedItem = "Tools"
                 For Each name As String In {" Rake ", "Saw", "  "}
-                    Ui.Answer(Of InputDialog)(DialogResult.OK, Sub(d) d.CB0AA.Text = name)
+                    Ui.Answer(Of InputDialog)(DialogResult.OK, Sub(d) d.InputTextBox.Text = name)
                     GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.NewItemLabel, {EventArgs.Empty})
                 Next
                 items = Texts(form.ItemList)
@@ -189,7 +189,7 @@ Public Class InventoryScreenTests
                 Ui.Answer(Of NewItemDialog)(DialogResult.Cancel)
                 form.QuickAddButton.PerformClick()
                 afterCancel = Ui.Data.ItemRecords.Count
-                Ui.Answer(Of NewItemDialog)(DialogResult.OK, Sub(d) offered = d.fum)
+                Ui.Answer(Of NewItemDialog)(DialogResult.OK, Sub(d) offered = d.SelectedCategory)
                 form.QuickAddButton.PerformClick()
                 search = form.SearchBox.Text
                 form.SearchBox.Text = "  "
@@ -216,11 +216,11 @@ Public Class InventoryScreenTests
                 Ui.Answer(Of ManageCategoriesDialog)(DialogResult.OK,
                     Sub(d)
                         For Each name As String In {"Garden", " ", "Tools"}
-                            Ui.Answer(Of InputDialog)(DialogResult.OK, Sub(i) i.CB0AA.Text = name)
+                            Ui.Answer(Of InputDialog)(DialogResult.OK, Sub(i) i.InputTextBox.Text = name)
                             d.AddButton.PerformClick()
                         Next
                         d.CategoryBox.SelectedItem = "Kitchen"
-                        Ui.Answer(Of InputDialog)(DialogResult.OK, Sub(i) i.CB0AA.Text = "Cooking")
+                        Ui.Answer(Of InputDialog)(DialogResult.OK, Sub(i) i.InputTextBox.Text = "Cooking")
                         d.RenameButton.PerformClick()
                         d.CategoryBox.SelectedItem = "Tools"
                         Ui.Answer(Of MessageDialog)(DialogResult.Cancel)
