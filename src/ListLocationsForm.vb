@@ -51,7 +51,7 @@ Public Class ListLocationsForm
                 name = item.Text
                 name = AddLocation(name)
                 ' Adding the same preset twice stores a suffixed name, such as "Den_2".
-                My.Forms.FormState.Session.Storage.BB6AA(name)
+                My.Forms.FormState.Session.Storage.AddLocation(name)
             Next
             ' The source selection is cleared so a later click does not add the same presets
             ' again.
@@ -67,7 +67,7 @@ Public Class ListLocationsForm
         If dialog.DialogResult = DialogResult.OK Then
             TargetList.SelectedItems.Clear()
             Dim name As String = AddLocation(dialog.InputTextBox.Text)
-            My.Forms.FormState.Session.Storage.BB6AA(name)
+            My.Forms.FormState.Session.Storage.AddLocation(name)
         End If
         ' The dialog's text is read before disposal, and it is released on both OK and Cancel.
         dialog.Dispose()
@@ -95,7 +95,7 @@ Public Class ListLocationsForm
                         If other.Text = newName Then other.SubItems(1).Text = itemCount
                     Next
                     ' Storage receives the final name, which may carry a suffix.
-                    My.Forms.FormState.Session.Storage.fdj(oldName, newName)
+                    My.Forms.FormState.Session.Storage.RenameLocation(oldName, newName)
                 End If
                 dialog.Dispose()
             Next
@@ -122,12 +122,12 @@ Public Class ListLocationsForm
                     dialog.ShowDialog()
                     If dialog.DialogResult = DialogResult.OK Then
                         item.Remove()
-                        My.Forms.FormState.Session.Storage.fdi(item.Text)
+                        My.Forms.FormState.Session.Storage.RemoveLocation(item.Text)
                     End If
                     dialog.Dispose()
                 Else
                     item.Remove()
-                    My.Forms.FormState.Session.Storage.fdi(item.Text)
+                    My.Forms.FormState.Session.Storage.RemoveLocation(item.Text)
                 End If
             Next
             UpdateContextMenu()

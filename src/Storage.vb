@@ -14,14 +14,14 @@ Public Class Storage
     ''' <summary>
     ''' Adds a location.
     ''' </summary>
-    Public Sub BB6AA(ByVal name As String)
+    Public Sub AddLocation(ByVal name As String)
         InventoryData.Location.Add(name)
     End Sub
 
     ''' <summary>
     ''' Renames a location; its records move with it.
     ''' </summary>
-    Public Sub fdj(ByVal oldName As String, ByVal newName As String)
+    Public Sub RenameLocation(ByVal oldName As String, ByVal newName As String)
         InventoryData.Location(InventoryData.Location.IndexOf(oldName)) = newName
         For Each record As ItemRecordType In InventoryData.ItemRecords
             If record.Location = oldName Then record.Location = newName
@@ -31,7 +31,7 @@ Public Class Storage
     ''' <summary>
     ''' Removes a location together with its records.
     ''' </summary>
-    Public Sub fdi(ByVal name As String)
+    Public Sub RemoveLocation(ByVal name As String)
         InventoryData.Location.Remove(name)
         InventoryData.ItemRecords.RemoveAll(Function(record) record.Location = name)
     End Sub
