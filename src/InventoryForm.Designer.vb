@@ -37,7 +37,7 @@ Partial Class InventoryForm
         Me.LocationLink = New System.Windows.Forms.LinkLabel()
         Me.CategoryHeaderLink = New System.Windows.Forms.LinkLabel()
         Me.RightPanel = New System.Windows.Forms.Panel()
-        Me.ItemNameLink = New System.Windows.Forms.LinkLabel()
+        Me.InventoryHeaderLink = New System.Windows.Forms.LinkLabel()
         Me.ItemHeaderLink = New System.Windows.Forms.LinkLabel()
         Me.HintLabel = New System.Windows.Forms.Label()
         Me.DeleteItemButton = New System.Windows.Forms.Button()
@@ -233,24 +233,24 @@ Partial Class InventoryForm
         'RightPanel
         '
         Me.RightPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(180, Byte), Integer), CType(CType(200, Byte), Integer), CType(CType(180, Byte), Integer))
-        Me.RightPanel.Controls.Add(Me.ItemNameLink)
+        Me.RightPanel.Controls.Add(Me.InventoryHeaderLink)
         Me.RightPanel.Controls.Add(Me.InventoryList)
         Me.RightPanel.Location = New System.Drawing.Point(477, 69)
         Me.RightPanel.Name = StringStore.ccy
         Me.RightPanel.Size = New System.Drawing.Size(194, 352)
         Me.RightPanel.TabIndex = 8
         '
-        'ItemNameLink
+        'InventoryHeaderLink
         '
-        Me.ItemNameLink.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.ItemNameLink.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ItemNameLink.Font = New System.Drawing.Font(StringStore.cda, 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ItemNameLink.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
-        Me.ItemNameLink.Location = New System.Drawing.Point(2, 2)
-        Me.ItemNameLink.Name = StringStore.cdc
-        Me.ItemNameLink.Size = New System.Drawing.Size(190, 24)
-        Me.ItemNameLink.TabIndex = 30
-        Me.ItemNameLink.Text = StringStore.cde
+        Me.InventoryHeaderLink.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.InventoryHeaderLink.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.InventoryHeaderLink.Font = New System.Drawing.Font(StringStore.cda, 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.InventoryHeaderLink.LinkArea = New System.Windows.Forms.LinkArea(0, 0)
+        Me.InventoryHeaderLink.Location = New System.Drawing.Point(2, 2)
+        Me.InventoryHeaderLink.Name = StringStore.cdc
+        Me.InventoryHeaderLink.Size = New System.Drawing.Size(190, 24)
+        Me.InventoryHeaderLink.TabIndex = 30
+        Me.InventoryHeaderLink.Text = StringStore.cde
         '
         'ItemHeaderLink
         '
@@ -419,7 +419,7 @@ Partial Class InventoryForm
     Friend WithEvents HintLabel As System.Windows.Forms.Label
     Friend WithEvents RightPanel As System.Windows.Forms.Panel
     Friend WithEvents NewItemLabel As System.Windows.Forms.Label
-    Friend WithEvents ItemNameLink As System.Windows.Forms.LinkLabel
+    Friend WithEvents InventoryHeaderLink As System.Windows.Forms.LinkLabel
     Friend WithEvents ManageButton As System.Windows.Forms.Button
     Friend WithEvents PromptLinkLabel As System.Windows.Forms.LinkLabel
     Friend WithEvents SearchBox As System.Windows.Forms.TextBox

@@ -66,7 +66,7 @@ Public Class InventoryForm
     ''' Lists categories that match the search text and returns True when at least one was listed.
     ''' </summary>
     Private Function DisplayCategories(categoryToSearchFor As String) As Boolean
-        Dim characterCount As Integer = 0
+        Dim categoryCount As Integer = 0
         Dim lengthOfSearchString As Integer = categoryToSearchFor.Length
 
         CategoryList.Items.Clear() 'Clear the category listbox
@@ -75,7 +75,7 @@ Public Class InventoryForm
             For Each key As String In My.Forms.FormState.Session.Storage.InventoryData.CategoryItems.Keys
                 If key.ToString() <> StringStore.cfa Then
                     CategoryList.Items.Add(key.ToString())
-                    characterCount += 1
+                    categoryCount += 1
                 End If
             Next
         Else 'Search if the search string is a substring of a category and display the category
@@ -93,13 +93,13 @@ Public Class InventoryForm
                     Next
                     If matchFound = True Then
                         CategoryList.Items.Add(key.ToString())
-                        characterCount += 1
+                        categoryCount += 1
                     End If
                 End If
             Next
         End If
 
-        If characterCount > 0 Then
+        If categoryCount > 0 Then
             Return True
         Else
             Return False
@@ -122,34 +122,34 @@ Public Class InventoryForm
             CategoryList.SelectedItem = CategoryList.Items(0)
         End If
 
-        Dim itemsOfServiceToDisplay As String
-        itemsOfServiceToDisplay = CategoryList.SelectedItem.ToString()
+        Dim categoryToDisplay As String
+        categoryToDisplay = CategoryList.SelectedItem.ToString()
 
         Dim lengthOfFilterString As Integer = filter.Length
 
         ItemList.Items.Clear()
 
         If filter = "" Then
-            Dim itemList As List(Of String) = New List(Of String)
+            Dim categoryItems As List(Of String) = New List(Of String)
             ' If the category is not a key of CategoryItems, the lookup throws and the item list
             ' stays empty.
             Try
-                itemList = My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(itemsOfServiceToDisplay)
+                categoryItems = My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(categoryToDisplay)
 
-                For i As Integer = 0 To itemList.Count - 1
-                    Me.ItemList.Items.Add(itemList(i))
+                For i As Integer = 0 To categoryItems.Count - 1
+                    Me.ItemList.Items.Add(categoryItems(i))
                 Next
             Catch ex As Exception
             End Try
         Else
-            Dim itemList As List(Of String) = New List(Of String)
+            Dim categoryItems As List(Of String) = New List(Of String)
             Try
-                itemList = My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(itemsOfServiceToDisplay)
+                categoryItems = My.Forms.FormState.Session.Storage.InventoryData.CategoryItems(categoryToDisplay)
 
-                For i As Integer = 0 To itemList.Count - 1
-                    Dim itemLength As Integer = itemList(i).Length
-                    If (itemLength >= lengthOfFilterString) And (Mid(itemList(i), 1, lengthOfFilterString) = filter) Then
-                        Me.ItemList.Items.Add(itemList(i))
+                For i As Integer = 0 To categoryItems.Count - 1
+                    Dim itemLength As Integer = categoryItems(i).Length
+                    If (itemLength >= lengthOfFilterString) And (Mid(categoryItems(i), 1, lengthOfFilterString) = filter) Then
+                        Me.ItemList.Items.Add(categoryItems(i))
                     End If
                 Next
             Catch ex As Exception
@@ -188,7 +188,7 @@ Public Class InventoryForm
     '----------------------------------------------------------------------
 
     Private Sub LocationCombo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LocationCombo.SelectedIndexChanged
-        ItemNameLink.Text = LocationCombo.SelectedItem.ToString() + StringStore.cfe
+        InventoryHeaderLink.Text = LocationCombo.SelectedItem.ToString() + StringStore.cfe
         DisplayStuffInventory()
         SearchBox.Focus()
     End Sub
@@ -244,9 +244,9 @@ Public Class InventoryForm
     End Function
 
     Private Sub MaxNumberReachedMessage()
-        Dim temp As MessageDialog = New MessageDialog(MessageIcon.ErrorCross, StringStore.cfm, StringStore.cfo, ButtonSet.OK_only)
-        temp.ShowDialog()
-        temp.Dispose()
+        Dim limitMessage As MessageDialog = New MessageDialog(MessageIcon.ErrorCross, StringStore.cfm, StringStore.cfo, ButtonSet.OK_only)
+        limitMessage.ShowDialog()
+        limitMessage.Dispose()
     End Sub
 
     Private Sub DeleteItemButton_Click(sender As Object, e As EventArgs) Handles DeleteItemButton.Click
@@ -300,14 +300,14 @@ Public Class InventoryForm
         ' entry. It is restored only if the location still exists.
         currentSelectedLocation = LocationCombo.SelectedItem.ToString()
 
-        Dim AddItem As ListLocationsForm = New ListLocationsForm()
+        Dim locationsForm As ListLocationsForm = New ListLocationsForm()
 
-        AddItem.ShowDialog()
-        If AddItem.DialogResult = DialogResult.OK Then
+        locationsForm.ShowDialog()
+        If locationsForm.DialogResult = DialogResult.OK Then
 
         End If
 
-        AddItem.Dispose()
+        locationsForm.Dispose()
 
         DisplayLocations()
         If LocationCombo.Items.Contains(currentSelectedLocation) Then
