@@ -40,10 +40,10 @@ Public Class InventoryReportRenderer
 
         ' This value is the width reserved for the first column, which holds the group or item
         ' name. Every data column starts after it.
-        Dim hieghtTot As Integer = 150
+        Dim firstColumnWidth As Integer = 150
         ' The 17 is the 10-pixel colour swatch plus its gap. With the default margins the base
         ' width is 20 + 17 + 150 + 20 = 207 before columns are added.
-        Dim pageWidth As Integer = _leftMargin + 17 + hieghtTot + _rightMargin
+        Dim pageWidth As Integer = _leftMargin + 17 + firstColumnWidth + _rightMargin
         Dim pageHeight As Integer = 0
 
         'Calculate Page Width
@@ -98,7 +98,6 @@ Public Class InventoryReportRenderer
         g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         g.Clear(Color.White)
 
-        Dim p As Pen = New Pen(Color.Black)
 
         Dim itemF As Font = New Font(StringStore.bue, 10, FontStyle.Regular)
         Dim fontBold As Font = New Font(StringStore.bug, 10, FontStyle.Bold)
@@ -129,13 +128,13 @@ Public Class InventoryReportRenderer
 
                 ' Trims one character at a time until the name fits the first column, less 5
                 ' pixels of padding.
-                While g.MeasureString(str, fontBold).Width > hieghtTot - 5
+                While g.MeasureString(str, fontBold).Width > firstColumnWidth - 5
                     str = Left(str, Len(str) - 1)
                 End While
 
                 g.DrawString(str, fontBold, Brushes.Black, _leftMargin + 17, yCoord)
 
-                Dim xCoord As Integer = _leftMargin + 17 + hieghtTot
+                Dim xCoord As Integer = _leftMargin + 17 + firstColumnWidth
 
                 For j = 0 To _settings.DataColumnsView.DataCols.Count - 1
                     Dim col As UserReportColumn = _settings.DataColumnsView.DataCols.Item(j)
@@ -173,13 +172,13 @@ Public Class InventoryReportRenderer
 
                         Dim record As String = itemRecord.Item
 
-                        While g.MeasureString(record, itemF).Width > hieghtTot - 5
+                        While g.MeasureString(record, itemF).Width > firstColumnWidth - 5
                             record = Left(record, Len(record) - 1)
                         End While
 
                         g.DrawString(record, itemF, Brushes.Black, xCoord, yCoord)
 
-                        xCoord = _leftMargin + 17 + hieghtTot
+                        xCoord = _leftMargin + 17 + firstColumnWidth
 
                         For k = 0 To _settings.DataColumnsView.DataCols.Count - 1
                             Dim col As UserReportColumn = _settings.DataColumnsView.DataCols.Item(k)
@@ -224,7 +223,7 @@ Public Class InventoryReportRenderer
 
                 Dim xCoord2 As Integer = _leftMargin + 17
                 g.DrawString(StringStore.buq, fontBold, Brushes.Black, xCoord2, yCoord)
-                xCoord2 = _leftMargin + 17 + hieghtTot
+                xCoord2 = _leftMargin + 17 + firstColumnWidth
 
                 For k = 0 To _settings.DataColumnsView.DataCols.Count - 1
                     Dim col As UserReportColumn = _settings.DataColumnsView.DataCols.Item(k)
@@ -261,7 +260,6 @@ Public Class InventoryReportRenderer
         rjust.Dispose()
         fontBold.Dispose()
         itemF.Dispose()
-        p.Dispose()
         g.Dispose()
         Return img
 
