@@ -33,10 +33,10 @@ Partial Public Class Crc32Utilities
     ''' <summary>
     ''' Create a new hash object
     ''' </summary>
-    ''' <param name="p">Hash algorithm to use</param>
-    Public Sub New(ByVal p As HashAlgorithmKind)
+    ''' <param name="algorithm">Hash algorithm to use</param>
+    Public Sub New(ByVal algorithm As HashAlgorithmKind)
         'Choose hashing algorithm
-        Select Case p
+        Select Case algorithm
             Case HashAlgorithmKind.CRC32
                 Me._hashAlgorithm = New Crc32Algorithm()
             Case HashAlgorithmKind.SHA1
@@ -77,33 +77,33 @@ Partial Public Class Crc32Utilities
     ''' <summary>
     ''' Create an updated hash of array
     ''' </summary>
-    ''' <param name="d">Data to hash</param>
+    ''' <param name="data">Data to hash</param>
     ''' <remarks>Create a new hash object first</remarks>
-    Public Function ComputeHash(ByVal d As HashResult) As HashResult
-        Return Me.HashBytes(d.Bytes)
+    Public Function ComputeHash(ByVal data As HashResult) As HashResult
+        Return Me.HashBytes(data.Bytes)
 
     End Function
 
     ''' <summary>
     ''' Create an updated hash of data with salt prepended
     ''' </summary>
-    ''' <param name="d">Data to hash</param>
+    ''' <param name="data">Data to hash</param>
     ''' <param name="salt">Salt to use in this hash</param>
     ''' <remarks>Create a new hash object first</remarks>
-    Public Function ComputeSaltedHash(ByVal d As HashResult, ByVal salt As HashResult) As HashResult
+    Public Function ComputeSaltedHash(ByVal data As HashResult, ByVal salt As HashResult) As HashResult
 
         ' The buffer holds the salt followed by the data. A 4-byte salt and 10-byte data give 14
         ' bytes, with the data at offset 4. An empty salt gives the plain hash.
-        Dim buf() As Byte = New Byte(d.Bytes.Length + salt.Bytes.Length - 1) {}
+        Dim buf() As Byte = New Byte(data.Bytes.Length + salt.Bytes.Length - 1) {}
         salt.Bytes.CopyTo(buf, 0)
-        d.Bytes.CopyTo(buf, salt.Bytes.Length)
+        data.Bytes.CopyTo(buf, salt.Bytes.Length)
 
         Return Me.HashBytes(buf)
 
     End Function
 
-    Private Function HashBytes(ByVal a() As Byte) As HashResult
-        Me._result.Bytes = Me._hashAlgorithm.ComputeHash(a)
+    Private Function HashBytes(ByVal data() As Byte) As HashResult
+        Me._result.Bytes = Me._hashAlgorithm.ComputeHash(data)
         Return Me._result
 
     End Function
